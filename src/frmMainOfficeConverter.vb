@@ -74,7 +74,7 @@ Public Class frmMainOfficeConverter
             txtSavePath.Text = sfd.FileName.ToString()
         Else
             MsgBox("No File Saved", MsgBoxStyle.Exclamation, "Error!")
-            txtSavePath.Text = "Click Here to Select Save Path...."
+            txtSavePath.Text = "Click Here to Select Save Path..."
             Exit Sub
         End If
     End Sub
