@@ -25,29 +25,21 @@ Public Class frmMainOfficeConverterTests
     Private Function Answering(ByVal action As Action, ByVal ParamArray fileNames() As String) As List(Of String)
         Dim shown As New List(Of String)
         Dim answered As New HashSet(Of Form)
-        Dim nextFile = 0
+        Dim answers As New Queue(Of String)(fileNames)
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick,
             Sub()
-                For Each window As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                    If window Is form OrElse Not window.Visible OrElse Not answered.Add(window) Then Continue For
-                    Dim controls = AllControls(window)
-                    Dim buttons = controls.OfType(Of Button)()
-                    Dim message = window.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                For Each window In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot form AndAlso f.Visible).ToArray()
+                    If Not answered.Add(window) Then Continue For
+                    Dim message = window.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+                    Dim combos = window.Controls.OfType(Of ComboBox)().ToArray()
                     If message IsNot Nothing Then
                         shown.Add(window.Text & ": " & CStr(message.GetValue(window)))
-                        buttons.First(Function(b) b.Text = "OK").PerformClick()
-                    ElseIf buttons.Any(Function(b) b.Text = "Cancel") Then
-                        Dim combos = controls.OfType(Of ComboBox)().ToList()
-                        shown.Add(combos.First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDownList).Text)
-                        Dim fileName = fileNames(nextFile)
-                        nextFile += 1
-                        If fileName = "Cancel" Then
-                            buttons.First(Function(b) b.Text = "Cancel").PerformClick()
-                        Else
-                            combos.First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
-                            buttons.First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
-                        End If
+                        window.AcceptButton.PerformClick()
+                    ElseIf combos.Any() Then
+                        shown.Add(combos(0).Text)
+                        combos(1).Text = answers.Dequeue()
+                        If combos(1).Text = "Cancel" Then window.CancelButton.PerformClick() Else window.AcceptButton.PerformClick()
                     Else
                         shown.Add(window.Text)
                         window.Close()
@@ -61,17 +53,8 @@ Public Class frmMainOfficeConverterTests
         Return shown
     End Function
 
-    Private Function Click(ByVal field As Control, ByVal ParamArray fileNames() As String) As List(Of String)
-        Return Answering(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(field, {EventArgs.Empty}), fileNames)
-    End Function
-
-    Private Function AllControls(ByVal parent As Control) As List(Of Control)
-        Dim found As New List(Of Control)
-        For Each child As Control In parent.Controls
-            found.Add(child)
-            found.AddRange(AllControls(child))
-        Next
-        Return found
+    Private Function Click(ByVal control As Control, ByVal ParamArray fileNames() As String) As List(Of String)
+        Return Answering(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(control, {EventArgs.Empty}), fileNames)
     End Function
 
     Private Function NewFile(ByVal name As String) As String
