@@ -20,7 +20,6 @@ Namespace Microsoft.Office.Interop
         End Sub
 
         Friend Sub SaveActive(ByVal fileName As String)
-            If files.Count = 0 Then Throw New System.InvalidOperationException("No file is open.")
             System.IO.File.WriteAllBytes(fileName, files(files.Count - 1))
         End Sub
 
