@@ -51,20 +51,18 @@ Public Class frmMainOfficeConverter
         sfd.InitialDirectory = 0
         sfd.RestoreDirectory = True
         sfd.ShowHelp = True
-        ' "xlsx" is tested before "xls", "docx" before "doc" and "pptx" before "ppt" because each
-        ' shorter name is contained in the longer one. The test runs on the whole path text, so
-        ' the first name found anywhere in it decides the filter.
-        If txtPath.Text.Contains("xlsx") Then
+        ' The input's extension decides the filter, whatever the folders in its path are named.
+        If txtPath.Text.EndsWith("xlsx") Then
             sfd.Filter = "Excel WorkBook|*.xls"
-        ElseIf txtPath.Text.Contains("xls") Then
+        ElseIf txtPath.Text.EndsWith("xls") Then
             sfd.Filter = "Excel WorkBook|*.xlsx"
-        ElseIf txtPath.Text.Contains("docx") Then
+        ElseIf txtPath.Text.EndsWith("docx") Then
             sfd.Filter = "Word Document|*.doc"
-        ElseIf txtPath.Text.Contains("doc") Then
+        ElseIf txtPath.Text.EndsWith("doc") Then
             sfd.Filter = "Word Document|*.docx"
-        ElseIf txtPath.Text.Contains("pptx") Then
+        ElseIf txtPath.Text.EndsWith("pptx") Then
             sfd.Filter = "PowerPoint Presentation|*.ppt"
-        ElseIf txtPath.Text.Contains("ppt") Then
+        ElseIf txtPath.Text.EndsWith("ppt") Then
             sfd.Filter = "PowerPoint Presentation|*.pptx"
         ElseIf txtPath.Text = "Click Here to Select File..." Then
             MsgBox("Please Choose Input File First...", MsgBoxStyle.Exclamation, "ERROR")
@@ -86,25 +84,25 @@ Public Class frmMainOfficeConverter
         If txtPath.Text = "Click Here to Select File..." Or txtSavePath.Text = "Click Here to Select Save Path..." Then
             MsgBox("Please Fill in Proper Information & then Continue", MsgBoxStyle.Exclamation, "ERROR!!")
             Exit Sub
-        ElseIf txtPath.Text.Contains("xlsx") Then
+        ElseIf txtPath.Text.EndsWith("xlsx") Then
             Dim objApplication As Excel.Application = New Excel.Application()
             objApplication.Workbooks.Open(txtPath.Text.ToString())
-            objApplication.SaveWorkspace(txtSavePath.Text.ToString())
+            objApplication.ActiveWorkbook.SaveAs(txtSavePath.Text.ToString(), Excel.XlFileFormat.xlExcel8)
             objApplication.Workbooks.Close()
             objApplication.Quit()
             MsgBox("File Successfully Converted..", MsgBoxStyle.MsgBoxRight, "PROCESS SUCCESSFUL")
-        ElseIf txtPath.Text.Contains("xls") Then
+        ElseIf txtPath.Text.EndsWith("xls") Then
             Dim objApplication As Excel.Application = New Excel.Application()
             objApplication.Workbooks.Open(txtPath.Text.ToString())
-            objApplication.SaveWorkspace(txtSavePath.Text.ToString())
+            objApplication.ActiveWorkbook.SaveAs(txtSavePath.Text.ToString(), Excel.XlFileFormat.xlOpenXMLWorkbook)
             objApplication.Workbooks.Close()
             objApplication.Quit()
             MsgBox("File Successfully Converted..", MsgBoxStyle.MsgBoxRight, "PROCESS SUCCESSFUL")
-        ElseIf txtPath.Text.Contains("docx") Then
+        ElseIf txtPath.Text.EndsWith("docx") Then
             Dim wordApp As Word.Application = New Word.Application()
             Try
                 wordApp.Documents.Open(txtPath.Text.ToString())
-                wordApp.ActiveDocument.SaveAs(txtSavePath.Text.ToString())
+                wordApp.ActiveDocument.SaveAs(txtSavePath.Text.ToString(), Word.WdSaveFormat.wdFormatDocument)
                 wordApp.Documents.Close()
                 wordApp.Quit()
                 MsgBox("File Successfully Converted..", MsgBoxStyle.MsgBoxRight, "PROCESS SUCCESSFUL")
@@ -115,7 +113,7 @@ Public Class frmMainOfficeConverter
                 wordApp.Quit()
             End Try
 
-        ElseIf txtPath.Text.Contains("doc") Then
+        ElseIf txtPath.Text.EndsWith("doc") Then
             Dim wordApp As Word.Application = New Word.Application()
             Try
                 wordApp.Documents.Open(txtPath.Text.ToString())
@@ -127,12 +125,12 @@ Public Class frmMainOfficeConverter
                 MsgBox(ex.Message)
                 wordApp.Quit()
             End Try
-        ElseIf txtPath.Text.Contains("pptx") Then
+        ElseIf txtPath.Text.EndsWith("pptx") Then
             Dim pptApp As PowerPoint.Application = New PowerPoint.Application()
             Try
                 ' msoFalse is the ReadOnly argument, so the presentation opens writable.
                 pptApp.Presentations.Open(txtPath.Text.ToString(), Microsoft.Office.Core.MsoTriState.msoFalse)
-                pptApp.ActivePresentation.SaveAs(txtSavePath.Text.ToString, PowerPoint.PpSaveAsFileType.ppSaveAsDefault)
+                pptApp.ActivePresentation.SaveAs(txtSavePath.Text.ToString, PowerPoint.PpSaveAsFileType.ppSaveAsPresentation)
                 pptApp.ActivePresentation.Close()
                 pptApp.Quit()
                 MsgBox("File Successfully Converted..", MsgBoxStyle.MsgBoxRight, "PROCESS SUCCESSFUL")
@@ -140,7 +138,7 @@ Public Class frmMainOfficeConverter
                 MsgBox(ex.Message)
                 pptApp.Quit()
             End Try
-        ElseIf txtPath.Text.Contains("ppt") Then
+        ElseIf txtPath.Text.EndsWith("ppt") Then
             Dim pptApp As PowerPoint.Application = New PowerPoint.Application()
             Try
                 pptApp.Presentations.Open(txtPath.Text.ToString(), Microsoft.Office.Core.MsoTriState.msoFalse)

@@ -1,8 +1,8 @@
 ' Stand-in for Microsoft Office (Excel, Word, PowerPoint), the host program that does the conversion and
 ' that these machines lack, with no COM to reach it by. Only the members that frmMainOfficeConverter calls:
-' Open reads the file at the path given and fails when there is none; SaveAs and SaveWorkspace write what
-' was opened at the path given; Close and Quit let go of it. The format conversion itself is Office's own
-' work and is not rebuilt.
+' Open reads the file at the path given and fails when there is none; SaveAs writes what was opened at the
+' path given; Close and Quit let go of it. The format conversion itself, to the file format that SaveAs
+' names, is Office's own work and is not rebuilt.
 
 Namespace Microsoft.Office.Core
     Public Enum MsoTriState
@@ -31,15 +31,39 @@ Namespace Microsoft.Office.Interop
             files.Clear()
         End Sub
     End Class
+
+    ''' <summary>The active workbook, document or presentation of a program.</summary>
+    Public Class ActiveFile
+        Private ReadOnly owner As OpenFiles
+
+        Friend Sub New(ByVal owner As OpenFiles)
+            Me.owner = owner
+        End Sub
+
+        Public Sub SaveAs(ByVal FileName As String, Optional ByVal FileFormat As Object = Nothing)
+            owner.SaveActive(FileName)
+        End Sub
+
+        Public Sub Close()
+            owner.CloseActive()
+        End Sub
+    End Class
 End Namespace
 
 Namespace Microsoft.Office.Interop.Excel
+    Public Enum XlFileFormat
+        xlOpenXMLWorkbook = 51
+        xlExcel8 = 56
+    End Enum
+
     Public Class Application
         Public ReadOnly Workbooks As New Workbooks
 
-        Public Sub SaveWorkspace(ByVal Filename As String)
-            Workbooks.SaveActive(Filename)
-        End Sub
+        Public ReadOnly Property ActiveWorkbook() As ActiveFile
+            Get
+                Return New ActiveFile(Workbooks)
+            End Get
+        End Property
 
         Public Sub Quit()
             Workbooks.Close()
@@ -56,12 +80,16 @@ Namespace Microsoft.Office.Interop.Excel
 End Namespace
 
 Namespace Microsoft.Office.Interop.Word
+    Public Enum WdSaveFormat
+        wdFormatDocument = 0
+    End Enum
+
     Public Class Application
         Public ReadOnly Documents As New Documents
 
-        Public ReadOnly Property ActiveDocument() As Document
+        Public ReadOnly Property ActiveDocument() As ActiveFile
             Get
-                Return New Document(Documents)
+                Return New ActiveFile(Documents)
             End Get
         End Property
 
@@ -77,31 +105,20 @@ Namespace Microsoft.Office.Interop.Word
             Read(FileName)
         End Sub
     End Class
-
-    Public Class Document
-        Private ReadOnly owner As Documents
-
-        Friend Sub New(ByVal owner As Documents)
-            Me.owner = owner
-        End Sub
-
-        Public Sub SaveAs(ByVal FileName As String)
-            owner.SaveActive(FileName)
-        End Sub
-    End Class
 End Namespace
 
 Namespace Microsoft.Office.Interop.PowerPoint
     Public Enum PpSaveAsFileType
+        ppSaveAsPresentation = 1
         ppSaveAsDefault = 11
     End Enum
 
     Public Class Application
         Public ReadOnly Presentations As New Presentations
 
-        Public ReadOnly Property ActivePresentation() As Presentation
+        Public ReadOnly Property ActivePresentation() As ActiveFile
             Get
-                Return New Presentation(Presentations)
+                Return New ActiveFile(Presentations)
             End Get
         End Property
 
@@ -115,22 +132,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
 
         Public Sub Open(ByVal FileName As String, ByVal [ReadOnly] As Core.MsoTriState)
             Read(FileName)
-        End Sub
-    End Class
-
-    Public Class Presentation
-        Private ReadOnly owner As Presentations
-
-        Friend Sub New(ByVal owner As Presentations)
-            Me.owner = owner
-        End Sub
-
-        Public Sub SaveAs(ByVal FileName As String, ByVal FileFormat As PpSaveAsFileType)
-            owner.SaveActive(FileName)
-        End Sub
-
-        Public Sub Close()
-            owner.CloseActive()
         End Sub
     End Class
 End Namespace

@@ -98,10 +98,11 @@ Public Class frmMainOfficeConverterTests
         Assert.Equal({"ERROR: Please Choose Input File First..."}, Click(form.txtSavePath))
         Assert.Equal(SavePlaceholder, form.txtSavePath.Text)
 
-        ' A name typed without an extension takes the one of the dialog's filter.
+        ' A name typed without an extension takes the one of the dialog's filter. Only the input's
+        ' extension counts, not a folder named "docs".
         For Each conversion In {"xlsx xls", "xls xlsx", "docx doc", "doc docx", "pptx ppt", "ppt pptx"}
             Dim types = conversion.Split(" "c)
-            form.txtPath.Text = Path.Combine(dir, "in." & types(0))
+            form.txtPath.Text = Path.Combine(dir, "docs", "in." & types(0))
             Click(form.txtSavePath, Path.Combine(dir, "out"))
             Assert.Equal(Path.Combine(dir, "out." & types(1)), form.txtSavePath.Text)
         Next
