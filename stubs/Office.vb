@@ -11,12 +11,15 @@ Namespace Microsoft.Office.Core
 End Namespace
 
 Namespace Microsoft.Office.Interop
-    ''' <summary>The files that one program has open, as the bytes read; the last opened is the active one.</summary>
-    Public MustInherit Class OpenFiles
+    ''' <summary>
+    ''' The workbooks, documents or presentations that one program has open, as the bytes read; the last
+    ''' opened is the active one.
+    ''' </summary>
+    Public Class OpenFiles
         Private ReadOnly files As New System.Collections.Generic.List(Of Byte())
 
-        Protected Sub Read(ByVal fileName As String)
-            files.Add(System.IO.File.ReadAllBytes(fileName))
+        Public Sub Open(ByVal FileName As String, Optional ByVal [ReadOnly] As Core.MsoTriState = Core.MsoTriState.msoFalse)
+            files.Add(System.IO.File.ReadAllBytes(FileName))
         End Sub
 
         Friend Sub SaveActive(ByVal fileName As String)
@@ -57,7 +60,7 @@ Namespace Microsoft.Office.Interop.Excel
     End Enum
 
     Public Class Application
-        Public ReadOnly Workbooks As New Workbooks
+        Public ReadOnly Workbooks As New OpenFiles
 
         Public ReadOnly Property ActiveWorkbook() As ActiveFile
             Get
@@ -69,14 +72,6 @@ Namespace Microsoft.Office.Interop.Excel
             Workbooks.Close()
         End Sub
     End Class
-
-    Public Class Workbooks
-        Inherits OpenFiles
-
-        Public Sub Open(ByVal Filename As String)
-            Read(Filename)
-        End Sub
-    End Class
 End Namespace
 
 Namespace Microsoft.Office.Interop.Word
@@ -85,7 +80,7 @@ Namespace Microsoft.Office.Interop.Word
     End Enum
 
     Public Class Application
-        Public ReadOnly Documents As New Documents
+        Public ReadOnly Documents As New OpenFiles
 
         Public ReadOnly Property ActiveDocument() As ActiveFile
             Get
@@ -97,14 +92,6 @@ Namespace Microsoft.Office.Interop.Word
             Documents.Close()
         End Sub
     End Class
-
-    Public Class Documents
-        Inherits OpenFiles
-
-        Public Sub Open(ByVal FileName As String)
-            Read(FileName)
-        End Sub
-    End Class
 End Namespace
 
 Namespace Microsoft.Office.Interop.PowerPoint
@@ -114,7 +101,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
     End Enum
 
     Public Class Application
-        Public ReadOnly Presentations As New Presentations
+        Public ReadOnly Presentations As New OpenFiles
 
         Public ReadOnly Property ActivePresentation() As ActiveFile
             Get
@@ -124,14 +111,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
 
         Public Sub Quit()
             Presentations.Close()
-        End Sub
-    End Class
-
-    Public Class Presentations
-        Inherits OpenFiles
-
-        Public Sub Open(ByVal FileName As String, ByVal [ReadOnly] As Core.MsoTriState)
-            Read(FileName)
         End Sub
     End Class
 End Namespace
