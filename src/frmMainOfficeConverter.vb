@@ -36,7 +36,7 @@ Public Class frmMainOfficeConverter
             ofd.Filter = "Office 2003 or Lower File|*.xls;*.doc;*.ppt"
         End If
         If ofd.ShowDialog = Windows.Forms.DialogResult.OK Then
-            txtPath.Text = ofd.FileName.ToString()
+            txtPath.Text = ofd.FileName
         Else
             ' Cancelling puts the placeholder back, so btnStart_Click will refuse to run.
             MsgBox("No File Choosen", MsgBoxStyle.Exclamation, "Error!")
@@ -69,7 +69,7 @@ Public Class frmMainOfficeConverter
             Exit Sub
         End If
         If sfd.ShowDialog = Windows.Forms.DialogResult.OK Then
-            txtSavePath.Text = sfd.FileName.ToString()
+            txtSavePath.Text = sfd.FileName
         Else
             MsgBox("No File Saved", MsgBoxStyle.Exclamation, "Error!")
             txtSavePath.Text = "Click Here to Select Save Path..."
@@ -86,23 +86,23 @@ Public Class frmMainOfficeConverter
             Exit Sub
         ElseIf txtPath.Text.EndsWith("xlsx") Then
             Dim objApplication As Excel.Application = New Excel.Application()
-            objApplication.Workbooks.Open(txtPath.Text.ToString())
-            objApplication.ActiveWorkbook.SaveAs(txtSavePath.Text.ToString(), Excel.XlFileFormat.xlExcel8)
+            objApplication.Workbooks.Open(txtPath.Text)
+            objApplication.ActiveWorkbook.SaveAs(txtSavePath.Text, Excel.XlFileFormat.xlExcel8)
             objApplication.Workbooks.Close()
             objApplication.Quit()
             MsgBox("File Successfully Converted..", MsgBoxStyle.MsgBoxRight, "PROCESS SUCCESSFUL")
         ElseIf txtPath.Text.EndsWith("xls") Then
             Dim objApplication As Excel.Application = New Excel.Application()
-            objApplication.Workbooks.Open(txtPath.Text.ToString())
-            objApplication.ActiveWorkbook.SaveAs(txtSavePath.Text.ToString(), Excel.XlFileFormat.xlOpenXMLWorkbook)
+            objApplication.Workbooks.Open(txtPath.Text)
+            objApplication.ActiveWorkbook.SaveAs(txtSavePath.Text, Excel.XlFileFormat.xlOpenXMLWorkbook)
             objApplication.Workbooks.Close()
             objApplication.Quit()
             MsgBox("File Successfully Converted..", MsgBoxStyle.MsgBoxRight, "PROCESS SUCCESSFUL")
         ElseIf txtPath.Text.EndsWith("docx") Then
             Dim wordApp As Word.Application = New Word.Application()
             Try
-                wordApp.Documents.Open(txtPath.Text.ToString())
-                wordApp.ActiveDocument.SaveAs(txtSavePath.Text.ToString(), Word.WdSaveFormat.wdFormatDocument)
+                wordApp.Documents.Open(txtPath.Text)
+                wordApp.ActiveDocument.SaveAs(txtSavePath.Text, Word.WdSaveFormat.wdFormatDocument)
                 wordApp.Documents.Close()
                 wordApp.Quit()
                 MsgBox("File Successfully Converted..", MsgBoxStyle.MsgBoxRight, "PROCESS SUCCESSFUL")
@@ -116,8 +116,8 @@ Public Class frmMainOfficeConverter
         ElseIf txtPath.Text.EndsWith("doc") Then
             Dim wordApp As Word.Application = New Word.Application()
             Try
-                wordApp.Documents.Open(txtPath.Text.ToString())
-                wordApp.ActiveDocument.SaveAs(txtSavePath.Text.ToString())
+                wordApp.Documents.Open(txtPath.Text)
+                wordApp.ActiveDocument.SaveAs(txtSavePath.Text)
                 wordApp.Documents.Close()
                 wordApp.Quit()
                 MsgBox("File Successfully Converted..", MsgBoxStyle.MsgBoxRight, "PROCESS SUCCESSFUL")
@@ -129,8 +129,8 @@ Public Class frmMainOfficeConverter
             Dim pptApp As PowerPoint.Application = New PowerPoint.Application()
             Try
                 ' msoFalse is the ReadOnly argument, so the presentation opens writable.
-                pptApp.Presentations.Open(txtPath.Text.ToString(), Microsoft.Office.Core.MsoTriState.msoFalse)
-                pptApp.ActivePresentation.SaveAs(txtSavePath.Text.ToString, PowerPoint.PpSaveAsFileType.ppSaveAsPresentation)
+                pptApp.Presentations.Open(txtPath.Text, Microsoft.Office.Core.MsoTriState.msoFalse)
+                pptApp.ActivePresentation.SaveAs(txtSavePath.Text, PowerPoint.PpSaveAsFileType.ppSaveAsPresentation)
                 pptApp.ActivePresentation.Close()
                 pptApp.Quit()
                 MsgBox("File Successfully Converted..", MsgBoxStyle.MsgBoxRight, "PROCESS SUCCESSFUL")
@@ -141,8 +141,8 @@ Public Class frmMainOfficeConverter
         ElseIf txtPath.Text.EndsWith("ppt") Then
             Dim pptApp As PowerPoint.Application = New PowerPoint.Application()
             Try
-                pptApp.Presentations.Open(txtPath.Text.ToString(), Microsoft.Office.Core.MsoTriState.msoFalse)
-                pptApp.ActivePresentation.SaveAs(txtSavePath.Text.ToString, PowerPoint.PpSaveAsFileType.ppSaveAsDefault)
+                pptApp.Presentations.Open(txtPath.Text, Microsoft.Office.Core.MsoTriState.msoFalse)
+                pptApp.ActivePresentation.SaveAs(txtSavePath.Text, PowerPoint.PpSaveAsFileType.ppSaveAsDefault)
                 pptApp.ActivePresentation.Close()
                 pptApp.Quit()
                 MsgBox("File Successfully Converted..", MsgBoxStyle.MsgBoxRight, "PROCESS SUCCESSFUL")
